@@ -1,0 +1,6 @@
+Namespace Cylaza.Sysatro.CAS.Core
+
+    Public Class AppSettings
+    End Class
+
+End Namespace

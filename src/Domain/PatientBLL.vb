@@ -1,0 +1,6 @@
+Namespace Cylaza.Sysatro.CAS.Domain
+
+    Public Class PatientBLL
+    End Class
+
+End Namespace

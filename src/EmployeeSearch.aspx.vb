@@ -134,7 +134,7 @@ Public Partial Class FrontDesk_EmployeeSearch
                     If _dtEmpList.Rows.Count > 0 AndAlso cmbEmpLanguageKnown.Value.Trim.Length > 0 Then
 
                         Try
-                            dtTemp = _dtEmpList.Select("KNOWNLANGUAGES like '%" + cmbEmpLanguageKnown.Value.Trim.ToString.ToUpper.Replace("'", "''") + "%'").CopyToDataTable()
+                            dtTemp = If(dtTemp.Rows.Count > 0, dtTemp, _dtEmpList).Select("KNOWNLANGUAGES like '%" + cmbEmpLanguageKnown.Value.Trim.ToString.ToUpper.Replace("'", "''") + "%'").CopyToDataTable()
                         Catch ex As Exception
                             _dtEmpList.Clear()
                             dtTemp.Dispose()

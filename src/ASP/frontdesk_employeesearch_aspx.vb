@@ -355,9 +355,10 @@ Namespace ASP
         Public Sub __DataBind__control10(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
-            ' DataItemIndex counts across the whole data source, not just the current page. With
-            ' PageSize 10, the first row of page 3 has DataItemIndex 20 and shows 21.
-            target.SetDataBoundString(0, Convert.ToString(Container.DataItemIndex + 1, CultureInfo.CurrentCulture))
+            ' The serial number counts across the whole data source, not just the current page. With
+            ' PageSize 10, the first row of page 3 shows 21. Mono's DataItemIndex counts within the page,
+            ' so the rows of the pages before it are added to the row's place on its page.
+            target.SetDataBoundString(0, Convert.ToString(If(Me.grdEmployeeSearch.AllowPaging, Me.grdEmployeeSearch.PageIndex * Me.grdEmployeeSearch.PageSize, 0) + Container.DisplayIndex + 1, CultureInfo.CurrentCulture))
         End Sub
 
         <DebuggerNonUserCode()>

@@ -649,6 +649,8 @@ Namespace ASP
             ctrl.CssClass = "NewButton"
             ctrl.ID = "ExtrFoodBtnEdit"
             ctrl.ToolTip = "Show Dependents"
+            ' A full postback: the dependents go into ModalDivForDependents, which lies outside UpdatePanel1.
+            Me.ScriptManger1.RegisterPostBackControl(ctrl)
             AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control37
             Return ctrl
         End Function

@@ -11,6 +11,8 @@ Public Class DependentsTests
         Dim page As New PageClient()
         page.Post("txtEmpName", "AHMED", "btnEmployeeSearch", "Search[Alt+R]")
         Dim button = Regex.Match(RowOf(page, "E001"), "<input type=""image"" name=""([^""]+)""").Groups(1).Value
+        ' The button posts the whole page, as the dependents lie outside the UpdatePanel.
+        Assert.Matches("_updateControls\(\[[^\]]*\], \[[^\]]*\], \[[^\]]*'" & Regex.Escape(button) & "'", page.Html)
         page.Post(button & ".x", "5", button & ".y", "5")
         Dim table = Regex.Match(page.Html, "<table id='tblDependentList'.*?</table>", RegexOptions.Singleline).Value
         Dim rows = Regex.Matches(table, "<tr>(.*?)</tr>", RegexOptions.Singleline).Cast(Of Match).Skip(1).

@@ -21,7 +21,7 @@ Public Class SearchTests
     <InlineData("E001 E003 E005 E010", "cmbEmpQualification", "MBBS")>
     <InlineData("E003 E004 E007 E009", "cmbEmpLanguageKnown", "ARABIC")>
     <InlineData("E005", "cmbEmpQualification", "MD", "cmbEmpLanguageKnown", "MALAYALAM")>
-    <InlineData("E001 E005", "cmbEmpDept", "", "cmbEmpDesignation", "CONS", "cmbEmpType", "PERM")>
+    <InlineData("E001 E005", "cmbEmpDesignation", "CONS", "cmbEmpType", "PERM")>
     Public Sub SearchFindsTheActiveEmployeesThatMeetEveryCriterion(ByVal codes As String, ParamArray fields() As String)
         Dim page As New PageClient()
         Search(page, fields)

@@ -21,6 +21,7 @@ install() {
 }
 
 as_postgres() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
+pgbin() { ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1; }
 
 start() {
     install
@@ -28,10 +29,8 @@ start() {
     stop
     mkdir -p "$RUN/pg" "$RUN/nginx"
     [ "$(id -u)" = 0 ] && chown postgres "$RUN" "$RUN/pg"
-    local pgbin
-    pgbin=$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1)
-    [ -f "$RUN/pg/PG_VERSION" ] || as_postgres "$pgbin/initdb" -D "$RUN/pg" -A trust -U postgres >/dev/null
-    as_postgres "$pgbin/pg_ctl" -D "$RUN/pg" -l "$RUN/pg.log" -w \
+    [ -f "$RUN/pg/PG_VERSION" ] || as_postgres "$(pgbin)/initdb" -D "$RUN/pg" -A trust -U postgres >/dev/null
+    as_postgres "$(pgbin)/pg_ctl" -D "$RUN/pg" -l "$RUN/pg.log" -w \
         -o "-c listen_addresses=127.0.0.1 -p $PG_PORT -k $RUN" start >/dev/null
     psql -h 127.0.0.1 -p $PG_PORT -U postgres -tAc "SELECT 1 FROM pg_database WHERE datname = 'hospital'" | grep -q 1 \
         || psql -h 127.0.0.1 -p $PG_PORT -U postgres -qc "CREATE DATABASE hospital"
@@ -79,7 +78,7 @@ stop() {
     [ -f "$RUN/nginx.pid" ] && nginx -c "$RUN/nginx.conf" -s stop 2>/dev/null || true
     [ -f "$RUN/fastcgi.pid" ] && kill "$(cat "$RUN/fastcgi.pid")" 2>/dev/null || true
     rm -f "$RUN/fastcgi.pid"
-    [ -f "$RUN/pg/postmaster.pid" ] && as_postgres "$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1)/pg_ctl" -D "$RUN/pg" -w stop >/dev/null || true
+    [ -f "$RUN/pg/postmaster.pid" ] && as_postgres "$(pgbin)/pg_ctl" -D "$RUN/pg" -w stop >/dev/null || true
 }
 
 case "${1:-}" in

@@ -10,6 +10,7 @@ RUN=${RUN_DIR:-/tmp/employee-search}
 PORT=${PORT:-8080}
 FCGI_PORT=${FCGI_PORT:-9000}
 PG_PORT=5433
+URL="http://127.0.0.1:$PORT/FrontDesk/EmployeeSearch.aspx"
 
 install() {
     if ! command -v fastcgi-mono-server4 nginx llvm-rc >/dev/null || ! ls /usr/lib/postgresql/*/bin/initdb >/dev/null 2>&1 \
@@ -66,12 +67,11 @@ http {
 }
 CONF
     nginx -c "$RUN/nginx.conf" -g "daemon on;"
-    local url="http://127.0.0.1:$PORT/FrontDesk/EmployeeSearch.aspx"
     for _ in $(seq 60); do
-        curl -sf -o /dev/null "$url" && break
+        curl -sf -o /dev/null "$URL" && break
         sleep 1
     done
-    echo "$url"
+    echo "$URL"
 }
 
 stop() {
@@ -87,7 +87,7 @@ case "${1:-}" in
     test)
         start
         trap stop EXIT
-        PAGE_URL="http://127.0.0.1:$PORT/FrontDesk/EmployeeSearch.aspx" dotnet test "$ROOT/tests/EmployeeSearch.Tests" -nologo
+        PAGE_URL="$URL" dotnet test "$ROOT/tests/EmployeeSearch.Tests" -nologo
         ;;
     *) echo "usage: bash site.sh start|stop|test" >&2; exit 2 ;;
 esac

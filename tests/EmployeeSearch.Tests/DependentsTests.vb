@@ -9,7 +9,7 @@ Public Class DependentsTests
     <Fact>
     Public Sub DependentsButtonShowsThatEmployeesDependents()
         Dim page As New PageClient()
-        page.Post("txtEmpName", "AHMED", "btnEmployeeSearch", "Search[Alt+R]")
+        page.Search("txtEmpName", "AHMED")
         Dim button = Regex.Match(RowOf(page, "E001"), "<input type=""image"" name=""([^""]+)""").Groups(1).Value
         ' The button posts the whole page, as the dependents lie outside the UpdatePanel.
         Assert.Matches("_updateControls\(\[[^\]]*\], \[[^\]]*\], \[[^\]]*'" & Regex.Escape(button) & "'", page.Html)
@@ -26,7 +26,7 @@ Public Class DependentsTests
     <Fact>
     Public Sub EmployeeWithoutDependentsHasNoButton()
         Dim page As New PageClient()
-        page.Post("cmbEmpDept", "CARD", "btnEmployeeSearch", "Search[Alt+R]")
+        page.Search("cmbEmpDept", "CARD")
         Assert.Contains("display:none", RowOf(page, "E002"))
         Assert.DoesNotContain("display:none", RowOf(page, "E001"))
     End Sub

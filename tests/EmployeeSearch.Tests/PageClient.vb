@@ -43,6 +43,11 @@ Public Class PageClient
         Return Html
     End Function
 
+    ' Presses Search with the given fields set.
+    Public Function Search(ParamArray fields() As String) As String
+        Return Post(fields.Concat({"btnEmployeeSearch", "Search[Alt+R]"}).ToArray())
+    End Function
+
     ' The options of a list, as value and text.
     Public Function Options(ByVal listName As String) As List(Of String())
         Dim sel = Regex.Match(Html, "<select\b[^>]*\bname=""" & listName & """[^>]*>(.*?)</select>", RegexOptions.Singleline)

@@ -5,10 +5,6 @@ Imports Npgsql
 
 Public Class SearchTests
 
-    Private Shared Function Search(ByVal page As PageClient, ParamArray fields() As String) As String
-        Return page.Post(fields.Concat({"btnEmployeeSearch", "Search[Alt+R]"}).ToArray())
-    End Function
-
     <Theory>
     <InlineData("E003", "txtEmpid", "e003")>
     <InlineData("E001 E009", "txtEmpName", "ahmed")>
@@ -24,33 +20,33 @@ Public Class SearchTests
     <InlineData("E001 E005", "cmbEmpDesignation", "CONS", "cmbEmpType", "PERM")>
     Public Sub SearchFindsTheActiveEmployeesThatMeetEveryCriterion(ByVal codes As String, ParamArray fields() As String)
         Dim page As New PageClient()
-        Search(page, fields)
+        page.Search(fields)
         Assert.Equal(codes.Split(" "c), page.Codes().OrderBy(Function(c) c).ToArray())
     End Sub
 
     <Fact>
     Public Sub SearchWithNoCriterionOrNoMatchSaysSo()
         Dim page As New PageClient()
-        Assert.Contains("ShowError('Warning','Please enter atleast one criteria');", Search(page))
-        Assert.Contains("ShowError('Warning','No employees found in given criteria');", Search(page, "txtEmpName", "NOBODY"))
+        Assert.Contains("ShowError('Warning','Please enter atleast one criteria');", page.Search())
+        Assert.Contains("ShowError('Warning','No employees found in given criteria');", page.Search("txtEmpName", "NOBODY"))
         ' A match in the database that the in-memory qualification filter then empties.
-        Assert.Contains("ShowError('Warning','No employees found in given criteria');", Search(page, "cmbEmpDept", "CARD", "cmbEmpQualification", "MBA"))
+        Assert.Contains("ShowError('Warning','No employees found in given criteria');", page.Search("cmbEmpDept", "CARD", "cmbEmpQualification", "MBA"))
         Assert.Empty(page.Codes())
     End Sub
 
     <Fact>
     Public Sub InactiveSwitchShowsOnlyInactiveEmployees()
         Dim page As New PageClient()
-        Search(page, "cmbEmpDept", "ADMN")
+        page.Search("cmbEmpDept", "ADMN")
         Assert.Equal({"E007", "E008"}, page.Codes().OrderBy(Function(c) c).ToArray())
-        Search(page, "cmbEmpDept", "ADMN", "chkEmpInactive", "on")
+        page.Search("cmbEmpDept", "ADMN", "chkEmpInactive", "on")
         Assert.Equal({"E012"}, page.Codes().ToArray())
     End Sub
 
     <Fact>
     Public Sub PagingShowsTheNextRowsWithTheSerialNumberCountingOn()
         Dim page As New PageClient()
-        Search(page, "txtEmpName", "A", "hidHeight", "3")
+        page.Search("txtEmpName", "A", "hidHeight", "3")
         Dim firstPage = page.Codes()
         page.Post("__EVENTTARGET", "grdEmployeeSearch", "__EVENTARGUMENT", "Page$2")
         Assert.Equal({"4", "5", "6"}, page.GridRows().Skip(1).Select(Function(r) r(0)).ToArray())
@@ -62,18 +58,18 @@ Public Class SearchTests
     <Fact>
     Public Sub PageSizeIsHidHeightWhenAboveOneElseTen()
         Dim page As New PageClient()
-        Search(page, "txtEmpName", "A", "hidHeight", "4")
+        page.Search("txtEmpName", "A", "hidHeight", "4")
         Assert.Equal(4, page.Codes().Count)
         Assert.Contains("Page$3", page.Html)
         page = New PageClient()
-        Search(page, "txtEmpName", "A", "hidHeight", "1")
+        page.Search("txtEmpName", "A", "hidHeight", "1")
         Assert.Equal(10, page.Codes().Count)
     End Sub
 
     <Fact>
     Public Sub ClearEmptiesTheFormAndHidesTheResults()
         Dim page As New PageClient()
-        Search(page, "txtEmpName", "A", "cmbEmpDept", "CARD")
+        page.Search("txtEmpName", "A", "cmbEmpDept", "CARD")
         Assert.NotEmpty(page.Codes())
         page.Post("__EVENTTARGET", "btnClear", "chkEmpInactive", "on", "txtEmpCountry", "INDIA")
         Assert.Empty(page.Codes())
@@ -87,7 +83,7 @@ Public Class SearchTests
     <Fact>
     Public Sub OkShowsExactlyTheTickedColumnsAndKeepsTheResults()
         Dim page As New PageClient()
-        Search(page, "txtEmpName", "AHMED")
+        page.Search("txtEmpName", "AHMED")
         page.Post("__EVENTTARGET", "btnOK", "chkEmpId", Nothing, "chkEmpName", Nothing, "chkDepartment", Nothing, "chkDesignation", Nothing,
                   "chkEmpType", Nothing, "chkEmpBlodGrp", Nothing, "chkPhone", "on", "chkNationality", "on")
         Assert.Equal({"Sl#", "Phone", "Country", "Patient ID", ""}, page.GridRows()(0))
@@ -98,7 +94,7 @@ Public Class SearchTests
     <Fact>
     Public Sub ExportSendsEveryMatchingRowAsAnExcelFile()
         Dim page As New PageClient()
-        Search(page, "txtEmpName", "A", "hidHeight", "3")
+        page.Search("txtEmpName", "A", "hidHeight", "3")
         page.Post("__EVENTTARGET", "btnExportExcel")
         Assert.Equal("application/vnd.ms-excel", page.Response.Content.Headers.ContentType.MediaType)
         Assert.Equal("EmployeeSearchResult.xls", page.Response.Content.Headers.ContentDisposition.FileName)
@@ -118,7 +114,7 @@ Public Class SearchTests
                          End Sub
             rename("ALTER TABLE EMPLOYMAST RENAME TO EMPLOYMAST_AWAY")
             Try
-                Assert.Contains("ShowError('Warning','Failed to search employee');", Search(page, "txtEmpName", "A"))
+                Assert.Contains("ShowError('Warning','Failed to search employee');", page.Search("txtEmpName", "A"))
             Finally
                 rename("ALTER TABLE EMPLOYMAST_AWAY RENAME TO EMPLOYMAST")
             End Try

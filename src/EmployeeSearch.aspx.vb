@@ -89,6 +89,10 @@ Public Partial Class FrontDesk_EmployeeSearch
             End If
 
             If txtEmpDateOfJoin.Value.Trim.Length > 0 Then
+                If Not _Isdate Then
+                    _functions.RunScript(Me, "ShowError('Warning','Please enter the date of joining as dd/MM/yyyy');", False)
+                    Exit Sub
+                End If
                 _sQuery = _sQuery & "and trunc(EMPLOYMAST.EMD_DOJ)= TO_DATE('" & _Doj.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & "',  'dd/MM/yyyy')"
             End If
 
@@ -445,6 +449,7 @@ Public Partial Class FrontDesk_EmployeeSearch
             If dt.Rows.Count = 1 Then
                 dtTemp.ImportRow(dt.Rows(0))
             ElseIf dt.Rows.Count > 1 Then
+                _maxPreiod = 0
                 For i = 0 To dt.Rows.Count - 1
 
                     If dt.Rows(i)(dt.Columns.Count - 2).ToString.Trim.Length <= 0 Then

@@ -348,11 +348,11 @@ Namespace ASP
             ctrl.TemplateControl = Me
             ctrl.SetStaticString(0, vbCrLf & "                                        ")
             ctrl.SetStaticString(1, vbCrLf & "                                    ")
-            AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control10
+            AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control10
             Return ctrl
         End Function
 
-        Public Sub __DataBind__control10(ByVal sender As Object, ByVal e As EventArgs)
+        Public Sub __DataBinding__control10(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim Container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             ' The serial number counts across the whole data source, not just the current page. With

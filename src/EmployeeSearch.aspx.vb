@@ -8,24 +8,24 @@ Imports System.Web.UI.WebControls
 
 Public Partial Class FrontDesk_EmployeeSearch
     Inherits System.Web.UI.Page
-    Dim _grenscript As New GenFunction
+    Dim _genFunction As New GenFunction
 
     Protected Sub btnEmployeeSearch_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEmployeeSearch.Click
 
 
         If (IsPostBack) Then
-            _grenscript.RunScript(Me, "calender();", False)
+            _genFunction.RunScript(Me, "calender();", False)
             If txtEmpid.Value.Trim.Length = 0 And txtEmpName.Value.Trim.Length = 0 And cmbEmpLanguageKnown.Value.Trim.Length = 0 And cmbEmpProSkills.Value.Trim.Length = 0 And cmbEmpQualification.Value.Trim.Length = 0 And cmbEmpDept.Value.Trim.Length = 0 And txtEmpDateOfJoin.Value.Trim.Length = 0 And txtEmpCountry.Value.Trim.Length = 0 And cmbEmpDesignation.Value.Trim.Length = 0 And cmbEmpType.Value.Trim.Length = 0 And chkEmpInactive.Checked = False Then
                 txtEmpid.Focus()
-                _grenscript.RunScript(Me, "ShowError('Warning','Please enter atleast one criteria');", False)
+                _genFunction.RunScript(Me, "ShowError('Warning','Please enter atleast one criteria');", False)
             Else
                 grdEmployeeSearch.PageIndex = 0
-                _grenscript.RunScript(Me, "$('#ui-datepicker-div').hide();", True)
+                _genFunction.RunScript(Me, "$('#ui-datepicker-div').hide();", True)
                 EmployeeSearch()
 
             End If
         Else
-            _grenscript.RunScript(Me, "SetdependendsDataTable(); ", True)
+            _genFunction.RunScript(Me, "SetdependendsDataTable(); ", True)
         End If
 
 
@@ -71,7 +71,7 @@ Public Partial Class FrontDesk_EmployeeSearch
 
             If txtEmpid.Value.Trim.Length > 0 Then
                 Dim _PatientBLL As New PatientBLL
-                _grenscript.RunScript(Me, "$('#txtEmpid').val('" & txtEmpid.Value.Trim.ToUpper.Replace("'", "") & "')", False)
+                _genFunction.RunScript(Me, "$('#txtEmpid').val('" & txtEmpid.Value.Trim.ToUpper.Replace("'", "") & "')", False)
                 _sQuery = _sQuery & "AND EMPLOYMAST.EMC_ALIAS= '" & txtEmpid.Value.Trim.Trim.ToUpper.Replace("'", "''") & "'  "
             End If
             If txtEmpName.Value.Trim.Length > 0 Then
@@ -113,10 +113,10 @@ Public Partial Class FrontDesk_EmployeeSearch
             Dim _dt As New DataTable
             _hospitalSettings = _SettingsBLL.GetHospitalSettings
             _dt = _EmployeeBL.GetEmpDatatable(_sQuery)
-            Dim Comlumns = (From dc As DataColumn In dtTemp.Columns
-                            Select dc.ColumnName).ToArray()
+            Dim columnNames = (From dc As DataColumn In dtTemp.Columns
+                               Select dc.ColumnName).ToArray()
             If Not IsNothing(_dt) AndAlso _dt.Rows.Count > 0 Then
-                Dim SearchedTable As DataTable = _dt.DefaultView.ToTable(True, Comlumns).Rows.OfType(Of DataRow)().CopyToDataTable
+                Dim SearchedTable As DataTable = _dt.DefaultView.ToTable(True, columnNames).Rows.OfType(Of DataRow)().CopyToDataTable
                 _dtEmpList = MergeDupRows(SearchedTable)
                 If IsNothing(_dtEmpList) Then
                     grdEmployeeSearch.DataSource = Nothing
@@ -187,7 +187,7 @@ Public Partial Class FrontDesk_EmployeeSearch
     End Sub
 
     Protected Sub btnClear_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.ServerClick
-        _grenscript.RunScript(Me, "$('#SearchListDiv').hide();$('#divdemmy').hide();", True)
+        _genFunction.RunScript(Me, "$('#SearchListDiv').hide();$('#divdemmy').hide();", True)
         grdEmployeeSearch.DataSource = Nothing
         grdEmployeeSearch.DataBind()
 
@@ -206,7 +206,7 @@ Public Partial Class FrontDesk_EmployeeSearch
         chkEmpInactive.Checked = False
         txtEmpid.Focus()
         btnClear.Disabled = False
-        _grenscript.RunScript(Me, " $('#DivPatInfo').fadeOut(1000);", False)
+        _genFunction.RunScript(Me, " $('#DivPatInfo').fadeOut(1000);", False)
 
     End Sub
 
@@ -214,7 +214,7 @@ Public Partial Class FrontDesk_EmployeeSearch
         If Not IsPostBack Then
             txtEmpid.Focus()
 
-            _grenscript.RunScript(Me, "$('#imgViewSearch').hide();", True)
+            _genFunction.RunScript(Me, "$('#imgViewSearch').hide();", True)
 
             Dim dt As DataTable
             Dim _employee As New EmployeeBL
@@ -261,7 +261,7 @@ Public Partial Class FrontDesk_EmployeeSearch
             cmbEmpLanguageKnown.Items.Insert(0, li)
 
         End If
-        _grenscript.RunScript(Me, "calender()", True)
+        _genFunction.RunScript(Me, "calender()", True)
     End Sub
 
     Protected Sub grdEmployeeSearch_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles grdEmployeeSearch.PageIndexChanging
@@ -349,9 +349,9 @@ Public Partial Class FrontDesk_EmployeeSearch
 
             EmployeeSearch()
             ShowMessage("")
-            _grenscript.RunScript(Me, "SetdependendsDataTable(); ", True)
+            _genFunction.RunScript(Me, "SetdependendsDataTable(); ", True)
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFunction.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
 
     End Sub
@@ -373,7 +373,7 @@ Public Partial Class FrontDesk_EmployeeSearch
             Response.Flush()
             Response.End()
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFunction.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
 
     End Sub
@@ -386,18 +386,18 @@ Public Partial Class FrontDesk_EmployeeSearch
 
         If e.CommandName = "ShowDependents" Then
             EmployeeSearch()
-            ShoDependents(e.CommandArgument)
+            ShowDependents(e.CommandArgument)
         End If
     End Sub
 
-    Private Sub ShoDependents(ByVal empCoed As String)
+    Private Sub ShowDependents(ByVal empCode As String)
         Dim _AppSettings As New AppSettings
         Try
             Dim _dtDependents As New DataTable
             Dim _EmployeeBl As New EmployeeBL
             Dim sbDependents As New Text.StringBuilder
 
-            _dtDependents = _EmployeeBl.GetEmpDependents(empCoed)
+            _dtDependents = _EmployeeBl.GetEmpDependents(empCode)
             If _dtDependents.Rows.Count > 0 Then
 
                 sbDependents.AppendLine("<div><table id='tblDependentList' class='RulledTable'style='width:100%;' >")
@@ -424,19 +424,19 @@ Public Partial Class FrontDesk_EmployeeSearch
                 sbDependents.AppendLine("</tbody>")
                 sbDependents.AppendLine("</table></div>")
                 ModalDivForDependents.InnerHtml = sbDependents.ToString
-                _grenscript.RunScript(Me, "SetdependendsDataTable();SetdependendsDialog(); ", True)
+                _genFunction.RunScript(Me, "SetdependendsDataTable();SetdependendsDialog(); ", True)
 
             End If
         Catch ex As Exception
 
-            _grenscript.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFunction.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
 
     End Sub
 
     Public Function MergeDupRows(dtOriginal As DataTable) As DataTable
         Dim dtTemp As DataTable = dtOriginal.Clone()
-        Dim _maxPreiod As Integer = 0
+        Dim _maxPeriod As Integer = 0
         Dim _itemCode As String
         Dim dt As DataTable
         Dim i As Integer
@@ -449,15 +449,15 @@ Public Partial Class FrontDesk_EmployeeSearch
             If dt.Rows.Count = 1 Then
                 dtTemp.ImportRow(dt.Rows(0))
             ElseIf dt.Rows.Count > 1 Then
-                _maxPreiod = 0
+                _maxPeriod = 0
                 For i = 0 To dt.Rows.Count - 1
 
                     If dt.Rows(i)(dt.Columns.Count - 2).ToString.Trim.Length <= 0 Then
-                        _maxPreiod = If(IsDBNull(dt.Rows(i)(dt.Columns.Count - 1)), 0, dt.Rows(i)(dt.Columns.Count - 1))
+                        _maxPeriod = If(IsDBNull(dt.Rows(i)(dt.Columns.Count - 1)), 0, dt.Rows(i)(dt.Columns.Count - 1))
                     End If
                 Next
                 For j = 0 To dt.Rows.Count - 1
-                    dt.Rows(j)(dt.Columns.Count - 1) = _maxPreiod
+                    dt.Rows(j)(dt.Columns.Count - 1) = _maxPeriod
                     If Not IsDBNull(dt.Rows(j)(dt.Columns.Count - 1)) And Not IsDBNull(dt.Rows(j)(dt.Columns.Count - 2)) Then
 
                         dtTemp.ImportRow(dt.Rows(j))

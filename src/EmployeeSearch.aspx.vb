@@ -72,7 +72,7 @@ Public Partial Class FrontDesk_EmployeeSearch
             If txtEmpid.Value.Trim.Length > 0 Then
                 Dim _PatientBLL As New PatientBLL
                 _genFunction.RunScript(Me, "$('#txtEmpid').val('" & txtEmpid.Value.Trim.ToUpper.Replace("'", "") & "')", False)
-                _sQuery = _sQuery & "AND EMPLOYMAST.EMC_ALIAS= '" & txtEmpid.Value.Trim.Trim.ToUpper.Replace("'", "''") & "'  "
+                _sQuery = _sQuery & "AND EMPLOYMAST.EMC_ALIAS= '" & txtEmpid.Value.Trim.ToUpper.Replace("'", "''") & "'  "
             End If
             If txtEmpName.Value.Trim.Length > 0 Then
                 _sQuery = _sQuery & "AND EMPLOYMAST.EMC_NAME LIKE '%" & txtEmpName.Value.Trim.ToUpper.Replace("'", "''") & "%'  "
@@ -97,7 +97,7 @@ Public Partial Class FrontDesk_EmployeeSearch
             End If
 
             If cmbEmpType.Value.Trim.Length > 0 Then
-                _sQuery = _sQuery & "AND EMPTYPE.TY_CODE = '" & cmbEmpType.Value.Trim.ToString.ToUpper.Replace("'", "''") & "'  "
+                _sQuery = _sQuery & "AND EMPTYPE.TY_CODE = '" & cmbEmpType.Value.Trim.ToUpper.Replace("'", "''") & "'  "
             End If
             If cmbEmpProSkills.Value.Trim.Length > 0 Then
                 _sQuery = _sQuery & "AND  REG_PROFSKILL.REGID LIKE '%" & cmbEmpProSkills.Value.Trim.Replace("'", "''") & "%'  "
@@ -129,7 +129,7 @@ Public Partial Class FrontDesk_EmployeeSearch
                 Else
                     If _dtEmpList.Rows.Count > 0 AndAlso cmbEmpQualification.Value.Trim.Length > 0 Then
                         Try
-                            dtTemp = _dtEmpList.Select("QUALIFICATIONS like '%" + cmbEmpQualification.Value.Trim.ToString.ToUpper.Replace("'", "''") + "%'").CopyToDataTable()
+                            dtTemp = _dtEmpList.Select("QUALIFICATIONS like '%" + cmbEmpQualification.Value.Trim.ToUpper.Replace("'", "''") + "%'").CopyToDataTable()
                         Catch ex As Exception
                             _dtEmpList.Clear()
                             dtTemp.Dispose()
@@ -138,7 +138,7 @@ Public Partial Class FrontDesk_EmployeeSearch
                     If _dtEmpList.Rows.Count > 0 AndAlso cmbEmpLanguageKnown.Value.Trim.Length > 0 Then
 
                         Try
-                            dtTemp = If(dtTemp.Rows.Count > 0, dtTemp, _dtEmpList).Select("KNOWNLANGUAGES like '%" + cmbEmpLanguageKnown.Value.Trim.ToString.ToUpper.Replace("'", "''") + "%'").CopyToDataTable()
+                            dtTemp = If(dtTemp.Rows.Count > 0, dtTemp, _dtEmpList).Select("KNOWNLANGUAGES like '%" + cmbEmpLanguageKnown.Value.Trim.ToUpper.Replace("'", "''") + "%'").CopyToDataTable()
                         Catch ex As Exception
                             _dtEmpList.Clear()
                             dtTemp.Dispose()
